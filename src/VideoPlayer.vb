@@ -155,7 +155,7 @@ Public Class VideoPlayer
             ' Bar width is position / duration times the inner width. 30s of 120s on a 494px panel
             ' gives 0.25 * 492 = 123px. Errors, such as when no video is loaded, are swallowed and
             ' the bar is left empty.
-            e.Graphics.FillRectangle(New SolidBrush(cc), 0, 0, Video1.CurrentPosition / Dr * (Me.Processs.Width - 2), Me.Processs.Height - 2)
+            e.Graphics.FillRectangle(New SolidBrush(cc), 0, 0, CSng(Video1.CurrentPosition / Dr * (Me.Processs.Width - 2)), Me.Processs.Height - 2)
         Catch ex As Exception
         End Try
     End Sub
