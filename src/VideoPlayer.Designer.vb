@@ -28,7 +28,7 @@ Partial Class VideoPlayer
         Me.Stops = New System.Windows.Forms.PictureBox()
         Me.PlayOrPause = New System.Windows.Forms.PictureBox()
         Me.Open = New System.Windows.Forms.PictureBox()
-        Me.Processs = New System.Windows.Forms.Panel()
+        Me.Progress = New System.Windows.Forms.Panel()
         Me.Times = New System.Windows.Forms.Label()
         Me.BackS = New System.Windows.Forms.PictureBox()
         Me.Screen = New System.Windows.Forms.Panel()
@@ -41,7 +41,7 @@ Partial Class VideoPlayer
         CType(Me.Stops, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PlayOrPause, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Open, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.Processs.SuspendLayout()
+        Me.Progress.SuspendLayout()
         CType(Me.BackS, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -66,7 +66,7 @@ Partial Class VideoPlayer
         Me.TableLayoutPanel1.Controls.Add(Me.Stops, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.PlayOrPause, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Open, 3, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Processs, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Progress, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.BackS, 4, 0)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -109,16 +109,16 @@ Partial Class VideoPlayer
         Me.Open.TabIndex = 1
         Me.Open.TabStop = False
         '
-        'Processs
+        'Progress
         '
-        Me.Processs.BackColor = System.Drawing.Color.Transparent
-        Me.Processs.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Processs.Controls.Add(Me.Times)
-        Me.Processs.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Processs.Location = New System.Drawing.Point(51, 3)
-        Me.Processs.Name = "Processs"
-        Me.Processs.Size = New System.Drawing.Size(494, 18)
-        Me.Processs.TabIndex = 2
+        Me.Progress.BackColor = System.Drawing.Color.Transparent
+        Me.Progress.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Progress.Controls.Add(Me.Times)
+        Me.Progress.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Progress.Location = New System.Drawing.Point(51, 3)
+        Me.Progress.Name = "Progress"
+        Me.Progress.Size = New System.Drawing.Size(494, 18)
+        Me.Progress.TabIndex = 2
         '
         'Times
         '
@@ -217,7 +217,7 @@ Partial Class VideoPlayer
         CType(Me.Stops, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PlayOrPause, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Open, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.Processs.ResumeLayout(False)
+        Me.Progress.ResumeLayout(False)
         CType(Me.BackS, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -228,7 +228,7 @@ Partial Class VideoPlayer
     Friend WithEvents PlayOrPause As System.Windows.Forms.PictureBox
     Friend WithEvents Open As System.Windows.Forms.PictureBox
     Friend WithEvents Screen As System.Windows.Forms.Panel
-    Friend WithEvents Processs As System.Windows.Forms.Panel
+    Friend WithEvents Progress As System.Windows.Forms.Panel
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Times As System.Windows.Forms.Label
     Friend WithEvents Stops As System.Windows.Forms.PictureBox

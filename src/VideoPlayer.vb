@@ -3,9 +3,9 @@ Imports Microsoft.DirectX
 Public Class VideoPlayer
     Friend Si As Size
     ''' <summary>
-    ''' cc is the progress fill colour, swapped with the background for contrast.
+    ''' ProgressColor is the progress fill colour, swapped with the background for contrast.
     ''' </summary>
-    Friend Dr As Double, cc As Color = Color.LightGray
+    Friend Dr As Double, ProgressColor As Color = Color.LightGray
     Private Sub Open_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Open.Click
         Dim ofd As New OpenFileDialog
         ofd.Filter = "所有文件|*.*"
@@ -141,7 +141,7 @@ Public Class VideoPlayer
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Try
-            Processs.Refresh()
+            Progress.Refresh()
             Times.Text = CTime(Video1.CurrentPosition) & " / " & CTime(Dr)
         Catch ex As Exception
 
@@ -150,12 +150,12 @@ Public Class VideoPlayer
         If Video1.CurrentPosition = Dr Then Call Stops_Click(Nothing, Nothing) : Exit Sub
     End Sub
 
-    Private Sub Processs_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Processs.Paint
+    Private Sub Progress_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Progress.Paint
         Try
             ' Bar width is position / duration times the inner width. 30s of 120s on a 494px panel
             ' gives 0.25 * 492 = 123px. Errors, such as when no video is loaded, are swallowed and
             ' the bar is left empty.
-            e.Graphics.FillRectangle(New SolidBrush(cc), 0, 0, CSng(Video1.CurrentPosition / Dr * (Me.Processs.Width - 2)), Me.Processs.Height - 2)
+            e.Graphics.FillRectangle(New SolidBrush(ProgressColor), 0, 0, CSng(Video1.CurrentPosition / Dr * (Me.Progress.Width - 2)), Me.Progress.Height - 2)
         Catch ex As Exception
         End Try
     End Sub
@@ -200,7 +200,7 @@ Public Class VideoPlayer
             Video1.Stop()
             Timer1.Stop()
             Times.Text = ""
-            Processs.Refresh()
+            Progress.Refresh()
             Video1.Dispose()
             ' SizeChanged tests for Nothing to know that no video is loaded.
             Video1 = Nothing
@@ -215,10 +215,10 @@ Public Class VideoPlayer
     End Sub
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackS.Click
         If Me.BackColor <> Color.Black Then
-            Me.BackColor = Color.Black : cc = Color.Gray : Times.ForeColor = Color.GhostWhite
+            Me.BackColor = Color.Black : ProgressColor = Color.Gray : Times.ForeColor = Color.GhostWhite
         Else
             Me.BackColor = Color.FromKnownColor(KnownColor.Control)
-            Times.ForeColor = Color.Black : cc = Color.LightGray
+            Times.ForeColor = Color.Black : ProgressColor = Color.LightGray
         End If
     End Sub
 

@@ -61,10 +61,10 @@ Public Class PlayerTests
     Sub TheTimerShowsTheTimeAndStopsAtTheEnd()
         Dim player = Open("tall.mp4")
         Assert.True(WaitFor(Function() player.Times.Text = "00:00:01 / 00:00:03"))
-        Using bar As New Bitmap(player.Processs.Width, player.Processs.Height)
-            player.Processs.DrawToBitmap(bar, New Rectangle(Point.Empty, bar.Size))
-            Assert.Equal(player.cc.ToArgb(), bar.GetPixel(bar.Width \ 4, 8).ToArgb())
-            Assert.NotEqual(player.cc.ToArgb(), bar.GetPixel(bar.Width \ 2, 8).ToArgb())
+        Using bar As New Bitmap(player.Progress.Width, player.Progress.Height)
+            player.Progress.DrawToBitmap(bar, New Rectangle(Point.Empty, bar.Size))
+            Assert.Equal(player.ProgressColor.ToArgb(), bar.GetPixel(bar.Width \ 4, 8).ToArgb())
+            Assert.NotEqual(player.ProgressColor.ToArgb(), bar.GetPixel(bar.Width \ 2, 8).ToArgb())
         End Using
         Assert.True(WaitFor(Function() Video1 Is Nothing, 4))
         Assert.Equal(Title, FFW.Name)
@@ -99,11 +99,11 @@ Public Class PlayerTests
         Dim player = Start()
         Click(player.BackS)
         Assert.Equal(Color.Black, player.BackColor)
-        Assert.Equal(Color.Gray, player.cc)
+        Assert.Equal(Color.Gray, player.ProgressColor)
         Assert.Equal(Color.GhostWhite, player.Times.ForeColor)
         Click(player.BackS)
         Assert.Equal(Color.FromKnownColor(KnownColor.Control), player.BackColor)
-        Assert.Equal(Color.LightGray, player.cc)
+        Assert.Equal(Color.LightGray, player.ProgressColor)
         Assert.Equal(Color.Black, player.Times.ForeColor)
     End Sub
 
