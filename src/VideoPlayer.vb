@@ -213,7 +213,7 @@ Public Class VideoPlayer
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackS.Click
+    Private Sub BackS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackS.Click
         If Me.BackColor <> Color.Black Then
             Me.BackColor = Color.Black : ProgressColor = Color.Gray : Times.ForeColor = Color.GhostWhite
         Else
