@@ -7,10 +7,10 @@ Imports Microsoft.DirectX.AudioVideoPlayback
 ''' </summary>
 Module Com
 	Public Video1 As Video
-	Public FFW As PaletteSet
+	Public Palette As PaletteSet
 	Public VP As VideoPlayer
 	''' <summary>
 	''' Starts False until code sets it.
 	''' </summary>
-	Public OrPlayed As Boolean
+	Public Playing As Boolean
 End Module

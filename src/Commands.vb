@@ -7,11 +7,11 @@ Imports Autodesk.AutoCAD.Windows
 Public Class Commands
 	<CommandMethod("VIDEOPLAYER")>
 	Public Sub VideoPlayerCommand()
-		If FFW Is Nothing Then
-			FFW = New PaletteSet("VideoPlayer - garvivel")
+		If Palette Is Nothing Then
+			Palette = New PaletteSet("VideoPlayer - garvivel")
 			VP = New VideoPlayer
-			FFW.Add("VideoPlayer", VP)
+			Palette.Add("VideoPlayer", VP)
 		End If
-		FFW.Visible = True
+		Palette.Visible = True
 	End Sub
 End Class

@@ -44,8 +44,8 @@ Public Class VideoPlayer
                 End If
                 ABs.Visible = False : VS.Visible = False
                 ' The cached duration in seconds drives the timer text, the bar and seeking.
-                OrPlayed = True : Dr = Video1.Duration : Me.PlayOrPause.BackgroundImage = My.Resources._675
-                FFW.Name = Microsoft.VisualBasic.FileIO.FileSystem.GetName(ofd.FileName)
+                Playing = True : Dr = Video1.Duration : Me.PlayOrPause.BackgroundImage = My.Resources._675
+                Palette.Name = Microsoft.VisualBasic.FileIO.FileSystem.GetName(ofd.FileName)
                 Timer1.Start()
             Catch ex As Exception
                 MsgBox("不是有效的视频文件 或 你的系统缺少解码器！", MsgBoxStyle.Information)
@@ -80,9 +80,9 @@ Public Class VideoPlayer
                         Video1.Play()
                     End If
                     ABs.Visible = False : VS.Visible = False
-                    OrPlayed = True : Dr = Video1.Duration
+                    Playing = True : Dr = Video1.Duration
                     Me.PlayOrPause.BackgroundImage = My.Resources._675
-                    FFW.Name = Microsoft.VisualBasic.FileIO.FileSystem.GetName(s)
+                    Palette.Name = Microsoft.VisualBasic.FileIO.FileSystem.GetName(s)
                     Timer1.Start()
                 Catch ex As Exception
                     MsgBox("不是有效的视频文件 或 你的系统缺少解码器！", MsgBoxStyle.Information)
@@ -128,11 +128,11 @@ Public Class VideoPlayer
         Try
             If Video1.Paused Then
                 Me.PlayOrPause.BackgroundImage = My.Resources._675
-                OrPlayed = True
+                Playing = True
                 Video1.Play()
             Else
                 Me.PlayOrPause.BackgroundImage = My.Resources._679
-                OrPlayed = False
+                Playing = False
                 Video1.Pause()
             End If
         Catch ex As Exception
@@ -205,7 +205,7 @@ Public Class VideoPlayer
             ' SizeChanged tests for Nothing to know that no video is loaded.
             Video1 = Nothing
             Screen.Visible = False
-            FFW.Name = "VideoPlayer - garvivel"
+            Palette.Name = "VideoPlayer - garvivel"
             ABs.Visible = True
             VS.Visible = True
             Dr = 0

@@ -4,14 +4,14 @@ Public Class PlayerTests
     <Fact>
     Sub TheCommandShowsOnePaletteWithThePlayer()
         Dim player = Start()
-        Dim palette = FFW
-        FFW.Visible = False
+        Dim first = Palette
+        Palette.Visible = False
         Call New Commands().VideoPlayerCommand()
-        Assert.Same(palette, FFW)
+        Assert.Same(first, Palette)
         Assert.Same(player, VP)
-        Assert.True(FFW.Visible)
+        Assert.True(Palette.Visible)
         Assert.Single(player.Parent.Controls)
-        Assert.Equal(Title, FFW.Name)
+        Assert.Equal(Title, Palette.Name)
         Assert.True(player.ABs.Visible AndAlso player.VS.Visible)
         Assert.Matches("^版本:\d+(\.\d+)+$", player.VS.Text)
     End Sub
@@ -26,7 +26,7 @@ Public Class PlayerTests
         Assert.Equal(New Rectangle(left, top, width, height), player.Screen.Bounds)
         Assert.True(player.Screen.Visible)
         Assert.False(player.ABs.Visible OrElse player.VS.Visible)
-        Assert.Equal(file, FFW.Name)
+        Assert.Equal(file, Palette.Name)
         Assert.True(player.Timer1.Enabled)
         Assert.True(WaitFor(Function() Video1.CurrentPosition > 0.1))
     End Sub
@@ -39,7 +39,7 @@ Public Class PlayerTests
         Raise(player, "OnDragEnter", drop)
         Assert.Equal(DragDropEffects.All, drop.Effect)
         Raise(player, "OnDragDrop", drop)
-        Assert.Equal("wide.mp4", FFW.Name)
+        Assert.Equal("wide.mp4", Palette.Name)
         Assert.Equal(New Rectangle(0, 22, 594, 334), player.Screen.Bounds)
         Assert.True(player.Timer1.Enabled)
     End Sub
@@ -67,7 +67,7 @@ Public Class PlayerTests
             Assert.NotEqual(player.ProgressColor.ToArgb(), bar.GetPixel(bar.Width \ 2, 8).ToArgb())
         End Using
         Assert.True(WaitFor(Function() Video1 Is Nothing, 4))
-        Assert.Equal(Title, FFW.Name)
+        Assert.Equal(Title, Palette.Name)
         Assert.False(player.Screen.Visible)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class PlayerTests
         Assert.False(player.Timer1.Enabled)
         Assert.Equal("", player.Times.Text)
         Assert.False(player.Screen.Visible)
-        Assert.Equal(Title, FFW.Name)
+        Assert.Equal(Title, Palette.Name)
         Assert.True(player.ABs.Visible AndAlso player.VS.Visible)
     End Sub
 
@@ -127,13 +127,13 @@ Public Class PlayerTests
         Dim player = Start()
         Assert.Equal({"DialogForm", "MessageBoxForm"}, Click(player.Open, Choose("notvideo.mp4"), Cancel))
         Assert.Null(Video1)
-        Assert.Equal(Title, FFW.Name)
+        Assert.Equal(Title, Palette.Name)
         Assert.False(player.Screen.Visible)
         Click(player.Open, Choose("wide.mp4"))
         Dim playing = Video1
         Click(player.Open, Cancel)
         Assert.Same(playing, Video1)
-        Assert.Equal("wide.mp4", FFW.Name)
+        Assert.Equal("wide.mp4", Palette.Name)
     End Sub
 
     <Fact>
@@ -145,7 +145,7 @@ Public Class PlayerTests
         Raise(player, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {DataFile("missing.mp4")}),
                                                       0, 10, 10, DragDropEffects.All, DragDropEffects.All))
         Assert.Same(playing, Video1)
-        Assert.Equal("wide.mp4", FFW.Name)
+        Assert.Equal("wide.mp4", Palette.Name)
         MouseAt(player.Times, "OnMouseUp", MouseButtons.Right, player.Times.Width)
         Assert.Equal(held, Video1.CurrentPosition)
     End Sub
