@@ -58,7 +58,7 @@ Module Player
     Function Choose(file As String) As Action(Of Form)
         Return Sub(dialog)
                    dialog.ActiveControl.Text = DataFile(file)
-                   CType(dialog.AcceptButton, Button).PerformClick()
+                   dialog.AcceptButton.PerformClick()
                End Sub
     End Function
 
